@@ -1,3 +1,4 @@
+Imports System.Data
 Imports System.Web.UI
 Imports Telerik.Web.UI
 
@@ -71,4 +72,98 @@ Public Class passwords_discovery_addaccountjob
     Protected WithEvents RequiredFieldValidator6 As WebControls.RequiredFieldValidator
     Protected WithEvents ValidationSummary1 As WebControls.ValidationSummary
     Protected WithEvents form1 As HtmlControls.HtmlForm
+
+    ' The lists the page offers and the jobs it saves.
+    Private ReadOnly Property DataFile As String
+        Get
+            Return Server.MapPath("~/App_Data/discovery.xml")
+        End Get
+    End Property
+
+    Private Function LoadData() As DataSet
+        Dim data As New DataSet()
+        data.ReadXml(DataFile)
+        Return data
+    End Function
+
+    Protected Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
+        If IsPostBack Then Return
+        JobTypeLabel.Text = "Add Account Discovery Job"
+        Dim data As DataSet = LoadData()
+        Sites.DataTextField = "SiteLocation"
+        Sites.DataValueField = "SiteID"
+        HostTypes.DataTextField = "HostType"
+        HostTypes.DataValueField = "HostTypeID"
+        OperatingSystems.DataTextField = "OperatingSystem"
+        OperatingSystems.DataValueField = "OperatingSystemID"
+        Sites.DataSource = data.Tables("Sites")
+        HostTypes.DataSource = data.Tables("HostTypes")
+        OperatingSystems.DataSource = data.Tables("OperatingSystems")
+        PasswordListComboBox.DataSource = data.Tables("PasswordLists")
+        Scripts.DataSource = data.Tables("Scripts")
+        PrivilegedAccountCredential.DataSource = data.Tables("PrivilegedAccounts")
+        DataBind()
+    End Sub
+
+    Protected Sub Page_PreRender(sender As Object, e As EventArgs) Handles Me.PreRender
+        NotificationImage.Visible = Notification.Text <> ""
+    End Sub
+
+    Private Shared Function CheckedValues(combo As RadComboBox) As String
+        Return String.Join(",", combo.CheckedItems.Select(Function(item) item.Value))
+    End Function
+
+    Protected Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
+        If Not IsValid Then Return
+        Dim data As DataSet = LoadData()
+        Dim jobs As DataTable = data.Tables("DiscoveryJobs")
+        For Each job As DataRow In jobs.Rows
+            If String.Equals(job("JobName").ToString(), JobName.Text, StringComparison.OrdinalIgnoreCase) Then
+                Notification.Text = "A Discovery Job with this name already exists."
+                Return
+            End If
+        Next
+        Dim row As DataRow = jobs.NewRow()
+        row("JobName") = JobName.Text
+        row("JobDescription") = JobDescription.Text
+        row("SiteID") = Sites.SelectedValue
+        row("SimulationMode") = SimulationMode.Checked
+        row("ReportAllActivities") = ReportAllActivities.SelectedValue
+        row("HostTypeIDs") = CheckedValues(HostTypes)
+        row("OperatingSystemIDs") = CheckedValues(OperatingSystems)
+        row("IncHostName") = IncHostName.Text
+        row("IncTagName") = IncTagName.Text
+        row("ExcHostName") = ExcHostName.Text
+        row("ExcTagName") = ExcTagName.Text
+        row("AccountsToDiscover") = AccountsToDiscover.Text
+        row("AccountsToExclude") = AccountsToExclude.Text
+        row("AdminGroupName") = AdminGroupName.Text
+        row("PasswordResetEnabled") = PasswordResetEnabled.Checked
+        row("HeartbeatEnabled") = HeartbeatEnabled.Checked
+        row("PasswordListID") = PasswordListComboBox.SelectedValue
+        row("GenRandomPassword") = GenRandomPassword.SelectedValue
+        row("InitialPassword") = InitialPassword.Text
+        row("ResetPassword") = ResetPassword.SelectedValue
+        row("RequiresCheckOut") = RequiresCheckOut.Checked
+        row("ChangeOnCheckin") = ChangeOnCheckin.Checked
+        row("CheckInHour") = CheckInHour.SelectedValue
+        row("CheckInMin") = CheckInMin.SelectedValue
+        row("PasswordTitle") = Title_Field.Text
+        row("PasswordDescription") = Description.Text
+        row("Script") = Scripts.SelectedValue
+        row("PrivilegedAccountID") = PrivilegedAccountCredential.SelectedValue
+        row("DiscoveryHour") = DiscoveryHour.SelectedValue
+        row("DiscoveryMinute") = DiscoveryMinute.SelectedValue
+        row("Interval") = Interval.SelectedValue
+        row("DayOfWeek") = DayOfWeek.SelectedValue
+        row("DayOfMonth") = DayOfMonth.SelectedValue
+        jobs.Rows.Add(row)
+        data.WriteXml(DataFile)
+        Notification.Text = "The Discovery Job was saved."
+    End Sub
+
+    ' Drops what was entered: a fresh form.
+    Protected Sub CancelButton_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
+        Response.Redirect(AppRelativeVirtualPath)
+    End Sub
 End Class
