@@ -35,6 +35,16 @@ Public Module Browser
         Return Post(page, box)
     End Function
 
+    ' Checks the radio button as a click does: the others of its group are unchecked.
+    Public Function Pick(page As IDocument, id As String) As IHtmlInputElement
+        Dim radio As IHtmlInputElement = page.QuerySelector(Of IHtmlInputElement)("#" & id)
+        For Each other As IHtmlInputElement In page.QuerySelectorAll(Of IHtmlInputElement)("[name='" & radio.Name & "']")
+            other.IsChecked = False
+        Next
+        radio.IsChecked = True
+        Return radio
+    End Function
+
     Public Function Shown(page As IDocument, id As String) As Boolean
         Return page.GetElementById(id) IsNot Nothing
     End Function

@@ -46,7 +46,7 @@ Public Class JobTests
         Next
         Fill(page, "ExcHostName", "test-host-9")
         Fill(page, "InitialPassword", "Initial-1")
-        page.QuerySelector(Of IHtmlInputElement)("#GenRandomPassword_1").IsChecked = True
+        Pick(page, "GenRandomPassword_1")
         page.QuerySelector(Of IHtmlSelectElement)("#DiscoveryHour").Value = "05"
         page = Post(page, "#SaveButton")
         Assert.Equal("The Discovery Job was saved.", page.GetElementById("Notification").TextContent)
