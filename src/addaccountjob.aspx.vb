@@ -103,6 +103,37 @@ Public Class passwords_discovery_addaccountjob
         Scripts.DataSource = data.Tables("Scripts")
         PrivilegedAccountCredential.DataSource = data.Tables("PrivilegedAccounts")
         DataBind()
+        ShowMaintenanceWindow(data)
+    End Sub
+
+    ' A site with a maintenance window shows it on the Schedule tab.
+    Private Sub ShowMaintenanceWindow(data As DataSet)
+        MaintenanceWindow.Text = ""
+        For Each site As DataRow In data.Tables("Sites").Rows
+            If site("SiteID").ToString() = Sites.SelectedValue Then MaintenanceWindow.Text = site("MaintenanceWindow").ToString()
+        Next
+        MaintenanceWindowDiv.Visible = MaintenanceWindow.Text <> ""
+    End Sub
+
+    Protected Sub Sites_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Sites.SelectedIndexChanged
+        ShowMaintenanceWindow(LoadData())
+    End Sub
+
+    Protected Sub HostTypes_ItemChecked(sender As Object, e As EventArgs) Handles HostTypes.ItemChecked
+        LocalAdminGroupDIV.Visible = HostTypes.CheckedItems.Exists(Function(item) item.Text = "Windows")
+    End Sub
+
+    ' The settings that only apply to password resets.
+    Protected Sub PasswordResetEnabled_CheckedChanged(sender As Object, e As EventArgs) Handles PasswordResetEnabled.CheckedChanged
+        ResetPassword.Enabled = PasswordResetEnabled.Checked
+        ChangeOnCheckin.Enabled = PasswordResetEnabled.Checked
+        Scripts.Enabled = PasswordResetEnabled.Checked
+    End Sub
+
+    Protected Sub Interval_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Interval.SelectedIndexChanged
+        DailyDiv.Visible = Interval.SelectedValue = "D"
+        WeeklyDiv.Visible = Interval.SelectedValue = "W"
+        MonthlyDiv.Visible = Interval.SelectedValue = "M"
     End Sub
 
     Protected Sub Page_PreRender(sender As Object, e As EventArgs) Handles Me.PreRender
@@ -155,8 +186,8 @@ Public Class passwords_discovery_addaccountjob
         row("DiscoveryHour") = DiscoveryHour.SelectedValue
         row("DiscoveryMinute") = DiscoveryMinute.SelectedValue
         row("Interval") = Interval.SelectedValue
-        row("DayOfWeek") = DayOfWeek.SelectedValue
-        row("DayOfMonth") = DayOfMonth.SelectedValue
+        row("DayOfWeek") = If(WeeklyDiv.Visible, DayOfWeek.SelectedValue, "")
+        row("DayOfMonth") = If(MonthlyDiv.Visible, DayOfMonth.SelectedValue, "")
         jobs.Rows.Add(row)
         data.WriteXml(DataFile)
         Notification.Text = "The Discovery Job was saved."
