@@ -6,7 +6,7 @@ Public Class JobTests
     Private Shared Function StoredJobs(name As String) As DataRow()
         Dim data As New DataSet()
         data.ReadXml(DataFile)
-        Return data.Tables("DiscoveryJobs").Rows.Cast(Of DataRow)().Where(Function(row) row("JobName").ToString() = name).ToArray()
+        Return data.Tables("DiscoveryJobs").Select().Where(Function(row) row("JobName").ToString() = name).ToArray()
     End Function
 
     Private Shared Sub Fill(page As IDocument, id As String, value As String)
@@ -66,6 +66,18 @@ Public Class JobTests
         Assert.Equal("05", job("DiscoveryHour").ToString())
         Assert.Equal("W", job("Interval").ToString())
         Assert.Equal("1", job("DayOfWeek").ToString())
+    End Sub
+
+    <Fact>
+    Public Sub SaveStoresTheDayOfTheIntervalShown()
+        Dim name As String = "Monthly " & Guid.NewGuid().ToString()
+        Dim page As IDocument = OpenFilledIn(name)
+        page = Post(page, Pick(page, "Interval_2"))
+        Pick(page, "DayOfMonth_14")
+        Post(page, "#SaveButton")
+        Dim job As DataRow = StoredJobs(name).Single()
+        Assert.Equal("15", job("DayOfMonth").ToString())
+        Assert.Equal("", job("DayOfWeek").ToString())
     End Sub
 
     <Fact>

@@ -17,22 +17,6 @@ Public Class PostBackTests
     End Sub
 
     <Fact>
-    Public Sub SaveStoresTheDayOfTheIntervalShown()
-        Dim name As String = "Monthly " & Guid.NewGuid().ToString()
-        Dim page As IDocument = Choose(Open(), "Interval_2")
-        Pick(page, "DayOfMonth_14")
-        page.QuerySelector(Of IHtmlInputElement)("#JobName").Value = name
-        page.QuerySelector(Of IHtmlInputElement)("#JobDescription").Value = "Monthly"
-        page.QuerySelector(Of IHtmlInputElement)("#Description").Value = "Monthly"
-        Post(page, "#SaveButton")
-        Dim data As New Data.DataSet()
-        data.ReadXml(DataFile)
-        Dim job As Data.DataRow = data.Tables("DiscoveryJobs").Select().Single(Function(row) row("JobName").ToString() = name)
-        Assert.Equal("15", job("DayOfMonth").ToString())
-        Assert.Equal("", job("DayOfWeek").ToString())
-    End Sub
-
-    <Fact>
     Public Sub TheWindowsHostTypeShowsTheLocalAdminGroup()
         Dim page As IDocument = Check(Open(), "#HostTypes", "Linux", True)
         Assert.False(Shown(page, "LocalAdminGroupDIV"))
