@@ -12,7 +12,7 @@ Public Class passwords_discovery_addaccountjob_aspx
 
     Private Shared initialized As Boolean
     Private Shared stringResource As Object
-    Private Shared fileDependencies As Object
+    Private Shared wrappedFileDependencies As Object
 
     Public Sub New()
         Me.AppRelativeVirtualPath = "~/passwords/discovery/addaccountjob.aspx"
@@ -21,7 +21,7 @@ Public Class passwords_discovery_addaccountjob_aspx
             Dim dependencies(1) As String
             dependencies(0) = "~/passwords/discovery/addaccountjob.aspx"
             dependencies(1) = "~/passwords/discovery/addaccountjob.aspx.vb"
-            fileDependencies = GetWrappedFileDependencies(dependencies)
+            wrappedFileDependencies = GetWrappedFileDependencies(dependencies)
             initialized = True
         End If
     End Sub
@@ -66,8 +66,7 @@ Public Class passwords_discovery_addaccountjob_aspx
     End Function
 
     Private Function BuildTitle() As HtmlControls.HtmlTitle
-        Dim title As New HtmlControls.HtmlTitle()
-        Return title
+        Return New HtmlControls.HtmlTitle()
     End Function
 
     Private Function BuildLitHead() As WebControls.Literal
@@ -102,9 +101,8 @@ Public Class passwords_discovery_addaccountjob_aspx
         Dim head As New HtmlControls.HtmlHead("head")
         Head1 = head
         head.ID = "Head1"
-        Dim link As HtmlControls.HtmlLink = BuildStylesheetLink()
         Dim parser As IParserAccessor = head
-        parser.AddParsedSubObject(link)
+        parser.AddParsedSubObject(BuildStylesheetLink())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<script type=""text/javascript"" src=""/App_JScript/jquery-1.9.1.min.js""></script>" & vbCrLf & "<script type=""text/javascript"" src=""/App_JScript/cs_library-8136.min.js""></script>" & vbCrLf & "    "))
         parser.AddParsedSubObject(BuildTitle())
         parser.AddParsedSubObject(BuildLitHead())
@@ -1017,7 +1015,7 @@ Public Class passwords_discovery_addaccountjob_aspx
         MyBase.FrameworkInitialize()
         Me.SetStringResourcePointer(stringResource, 0)
         BuildControlTree(Me)
-        AddWrappedFileDependencies(fileDependencies)
+        AddWrappedFileDependencies(wrappedFileDependencies)
         Request.ValidateInput()
     End Sub
 
